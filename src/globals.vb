@@ -200,6 +200,19 @@ Module Globals
         End If
     End Function
 
+    'fills the screen points of a curve, one point for each of its NumPoints values
+    Sub MakePoints(ByRef MyCurve As curve)
+        With MyCurve
+            ' X runs from FDL at 0 to FDH at ScreenWidth and Y from LDH at 0 to LDL at
+            ' ScreenHeight, the mapping that CROScreen_MouseMove inverts.
+            ReDim .Ps(.NumPoints - 1)
+            For i As Integer = 0 To .NumPoints - 1
+                .Ps(i).X = CInt((.Values(i).DF - FDL) * ScreenWidth / (FDH - FDL))
+                .Ps(i).Y = CInt((LDH - .Values(i).DL) * ScreenHeight / (LDH - LDL))
+            Next i
+        End With
+    End Sub
+
     'sets or resets a marker in the current curve, if reset
     '  return value is -2, If no reset and error then -1
     '  else returns 0,1,2 ... (for the reset it's 0,1,2,... before reset)

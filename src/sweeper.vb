@@ -252,7 +252,7 @@ Public Class sweeper
 
 
 
-    Private Sub portselect_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub portselect_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PortSelect.SelectedIndexChanged
         If SerialPort1.IsOpen Then
             SerialPort1.Close()
             btnCom.Text = "Start"
@@ -370,6 +370,7 @@ Public Class sweeper
             Else
                 AD9850Cal.FClkNUD.Value = AD9850RefClk
             End If
+            InEdit = False
             Dim retval As Integer = AD9850Cal.ShowDialog()
             If retval = DialogResult.OK Then OptSave()
         Else
@@ -383,6 +384,7 @@ Public Class sweeper
         stopsweep()
         normalizeoffAll()
         If CommsUp Then
+            InEdit = False
             Dim retval As DialogResult = AD8307Cal.ShowDialog()
             If retval = DialogResult.OK Then
                 OptSave()
