@@ -9,15 +9,15 @@ Module UI
 
     Private Sub StartPump()
         Dim Ready As New Threading.ManualResetEvent(False)
-        Dim Loop1 As New Threading.Thread(Sub()
+        Dim FormsThread As New Threading.Thread(Sub()
                                                Pump = New Control()
                                                Pump.CreateControl()
                                                Ready.Set()
                                                Application.Run()
                                            End Sub)
-        Loop1.IsBackground = True
-        Loop1.SetApartmentState(Threading.ApartmentState.STA)
-        Loop1.Start()
+        FormsThread.IsBackground = True
+        FormsThread.SetApartmentState(Threading.ApartmentState.STA)
+        FormsThread.Start()
         Ready.WaitOne()
     End Sub
 
