@@ -33,20 +33,23 @@ Public Class GlobalsTests
 
     <Fact>
     Sub MakePointsMapsDisplayValuesOntoTheScreen()
-        FDL = 1000000 : FDH = 31000000 : LDH = 10 : LDL = -70
-        ScreenWidth = 400 : ScreenHeight = 320
-        Dim Trace As New curve
-        Trace.Values = {Reading(1000000, 10), Reading(8500000, -12.5), Reading(31000000, -70), Reading(0, 0)}
-        Trace.NumPoints = 3
-        MakePoints(Trace)
-        Assert.Equal({New Drawing.Point(0, 0), New Drawing.Point(100, 90), New Drawing.Point(400, 320)}, Trace.Ps)
-        ' The cross-hair readout of CROScreen_MouseMove, at the middle point.
-        Dim X As Integer = Trace.Ps(1).X, Y As Integer = Trace.Ps(1).Y
-        Assert.Equal(8500000, -(X * (FDL - FDH) - ScreenWidth * FDL) / ScreenWidth)
-        Assert.Equal(-12.5, (Y * (LDL - LDH) + ScreenHeight * LDH) / ScreenHeight)
-        Trace.NumPoints = 0
-        MakePoints(Trace)
-        Assert.Empty(Trace.Ps)
+        ' On the forms' thread, where a paint of the main window sets ScreenWidth and ScreenHeight.
+        Run(Sub()
+                FDL = 1000000 : FDH = 31000000 : LDH = 10 : LDL = -70
+                ScreenWidth = 400 : ScreenHeight = 320
+                Dim Trace As New curve
+                Trace.Values = {Reading(1000000, 10), Reading(8500000, -12.5), Reading(31000000, -70), Reading(0, 0)}
+                Trace.NumPoints = 3
+                MakePoints(Trace)
+                Assert.Equal({New Drawing.Point(0, 0), New Drawing.Point(100, 90), New Drawing.Point(400, 320)}, Trace.Ps)
+                ' The cross-hair readout of CROScreen_MouseMove, at the middle point.
+                Dim X As Integer = Trace.Ps(1).X, Y As Integer = Trace.Ps(1).Y
+                Assert.Equal(8500000.0, -(X * (FDL - FDH) - ScreenWidth * FDL) / ScreenWidth)
+                Assert.Equal(-12.5, (Y * (LDL - LDH) + ScreenHeight * LDH) / ScreenHeight)
+                Trace.NumPoints = 0
+                MakePoints(Trace)
+                Assert.Empty(Trace.Ps)
+            End Sub)
     End Sub
 
     <Fact>
