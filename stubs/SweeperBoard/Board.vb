@@ -35,8 +35,9 @@ Module Board
                 Dim Port As Integer = Convert.ToInt32(Packed.Substring(2, 1), 16)
                 Dim Count As Integer = Convert.ToInt32(Packed.Substring(3, 2), 16)
                 If Port <= 2 And Count >= 1 And Count <= 64 Then
-                    Dim Sum As Integer = Count * Counts(Level(Port))
-                    Console.Error.WriteLine(Cmd & ": port " & Port & " at " & Freq.ToString("0") & " Hz, " & Level(Port).ToString("0.00") & " dBm, sum " & Sum)
+                    Dim Dbm As Double = Level(Port)
+                    Dim Sum As Integer = Count * Counts(Dbm)
+                    Console.Error.WriteLine(Cmd & ": port " & Port & " at " & Freq.ToString("0") & " Hz, " & Dbm.ToString("0.00") & " dBm, sum " & Sum)
                     Return "V0" & Port & Sum.ToString("x4")
                 End If
             End If
