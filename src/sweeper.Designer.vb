@@ -738,6 +738,7 @@ Partial Class sweeper
         Me.P0NameLab.Size = New System.Drawing.Size(60, 15)
         Me.P0NameLab.TabIndex = 47
         Me.P0NameLab.Text = "Channel 0 "
+        Me.P0NameLab.UseCompatibleTextRendering = True
         '
         'P1NameLab
         '
@@ -749,6 +750,7 @@ Partial Class sweeper
         Me.P1NameLab.Size = New System.Drawing.Size(60, 15)
         Me.P1NameLab.TabIndex = 48
         Me.P1NameLab.Text = "Channel 1 "
+        Me.P1NameLab.UseCompatibleTextRendering = True
         '
         'P2NameLab
         '
@@ -761,6 +763,7 @@ Partial Class sweeper
         Me.P2NameLab.Size = New System.Drawing.Size(57, 15)
         Me.P2NameLab.TabIndex = 49
         Me.P2NameLab.Text = "Channel 2"
+        Me.P2NameLab.UseCompatibleTextRendering = True
         '
         'C1Group
         '

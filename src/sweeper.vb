@@ -257,10 +257,12 @@ Public Class sweeper
             SerialPort1.Close()
             btnCom.Text = "Start"
         End If
+        checkport()
     End Sub
 
     Private Sub ddBaud_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddBaud.SelectedIndexChanged
         If SerialPort1.IsOpen Then stopit()
+        checkport()
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click

@@ -64,7 +64,7 @@ Public Class SweeperTests
     End Sub
 
     <Fact>
-    Sub PickingAnotherPortClosesTheOpenOne()
+    Sub PickingAnotherPortOrBaudDisconnects()
         Fresh()
         Connect()
         Run(Sub()
@@ -72,6 +72,18 @@ Public Class SweeperTests
                 Main.PortSelect.SelectedIndex = Main.PortSelect.Items.Add("/dev/ttyUSB1")
                 Assert.False(Main.SerialPort1.IsOpen)
                 Assert.Equal("Start", Main.btnCom.Text)
+                Assert.False(CommsUp)
+                Assert.Equal(Drawing.Color.Red, Main.LabLed.BackColor)
+            End Sub)
+        Connect()
+        Run(Sub()
+                Dim Main As sweeper = Forms.sweeper
+                Assert.True(CommsUp)
+                Main.ddBaud.SelectedIndex = 5
+                Assert.False(Main.SerialPort1.IsOpen)
+                Assert.Equal("Start", Main.btnCom.Text)
+                Assert.False(CommsUp)
+                Assert.Equal(Drawing.Color.Red, Main.LabLed.BackColor)
             End Sub)
     End Sub
 
