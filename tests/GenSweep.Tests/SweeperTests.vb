@@ -25,6 +25,16 @@ Public Class SweeperTests
         Raise(Screen, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
     End Sub
 
+    ''' <summary>
+    ''' The port closed and the program knowing it: Start on the button, Connected red.
+    ''' </summary>
+    Private Shared Sub AssertDisconnected(ByVal Main As sweeper)
+        Assert.False(Main.SerialPort1.IsOpen)
+        Assert.Equal("Start", Main.btnCom.Text)
+        Assert.False(CommsUp)
+        Assert.Equal(Drawing.Color.Red, Main.LabLed.BackColor)
+    End Sub
+
     <Fact>
     Sub StartUpLoadsTheDefaults()
         Fresh()
@@ -57,9 +67,7 @@ Public Class SweeperTests
                 Assert.Equal({Drawing.Color.GreenYellow, Drawing.Color.GreenYellow, Drawing.Color.GreenYellow, Drawing.Color.GreenYellow},
                              {Main.LabLed.BackColor, Main.labCD.BackColor, Main.LabDSR.BackColor, Main.LabCTS.BackColor})
                 Main.btnCom.PerformClick()
-                Assert.Equal("Start", Main.btnCom.Text)
-                Assert.False(CommsUp)
-                Assert.Equal(Drawing.Color.Red, Main.LabLed.BackColor)
+                AssertDisconnected(Main)
             End Sub)
     End Sub
 
@@ -70,20 +78,14 @@ Public Class SweeperTests
         Run(Sub()
                 Dim Main As sweeper = Forms.sweeper
                 Main.PortSelect.SelectedIndex = Main.PortSelect.Items.Add("/dev/ttyUSB1")
-                Assert.False(Main.SerialPort1.IsOpen)
-                Assert.Equal("Start", Main.btnCom.Text)
-                Assert.False(CommsUp)
-                Assert.Equal(Drawing.Color.Red, Main.LabLed.BackColor)
+                AssertDisconnected(Main)
             End Sub)
         Connect()
         Run(Sub()
                 Dim Main As sweeper = Forms.sweeper
                 Assert.True(CommsUp)
                 Main.ddBaud.SelectedIndex = 5
-                Assert.False(Main.SerialPort1.IsOpen)
-                Assert.Equal("Start", Main.btnCom.Text)
-                Assert.False(CommsUp)
-                Assert.Equal(Drawing.Color.Red, Main.LabLed.BackColor)
+                AssertDisconnected(Main)
             End Sub)
     End Sub
 
