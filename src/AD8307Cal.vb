@@ -33,6 +33,11 @@ Public Class AD8307Cal
         _A2DCnt1 = In1CntNUD.Value
         _A2DCnt2 = In2CntNUD.Value
 
+        If _dBm1 = _dBm2 Or _A2DCnt1 = _A2DCnt2 Then
+            MsgBox("The two levels, and their two counts, must differ")
+            Exit Sub
+        End If
+
         ' The two levels must differ, or the divisor here is zero. Abs keeps the slope positive
         ' whichever point is higher. Example: 0 dBm at 1000 counts and -60 dBm at 400 counts give
         ' 10 counts per dB.
@@ -122,6 +127,7 @@ Public Class AD8307Cal
         InEdit = True
         RunB.Text = "Run"
         CurMode = 0
+        TestGroup.Enabled = True
     End Sub
 
     Private Sub GroupBox4_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox4.Leave
@@ -142,6 +148,7 @@ Public Class AD8307Cal
         InEdit = True
         RunB.Text = "Run"
         CurMode = 0
+        TestGroup.Enabled = True
     End Sub
 
     Private Sub AD8307ConstNUD_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AD8307ConstNUD.Leave
@@ -152,6 +159,7 @@ Public Class AD8307Cal
         InEdit = True
         RunB.Text = "Run"
         CurMode = 0
+        TestGroup.Enabled = True
     End Sub
 
     Private Sub AD8307ScaleNUD_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AD8307ScaleNUD.Leave

@@ -104,7 +104,7 @@ Public Class Channels
         Next I
 
         ColorDialog1.CustomColors = intColorList
-        ColorDialog1.Color = Port0ColorB.BackColor
+        ColorDialog1.Color = Port0ColorB.ForeColor
         ' Any result other than Cancel is taken as accepted.
         If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             Port0ColorB.ForeColor = ColorDialog1.Color
@@ -141,7 +141,7 @@ Public Class Channels
         Next I
 
         ColorDialog1.CustomColors = intColorList
-        ColorDialog1.Color = Port1ColorB.BackColor
+        ColorDialog1.Color = Port1ColorB.ForeColor
         If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             Port1ColorB.ForeColor = ColorDialog1.Color
         End If
@@ -175,7 +175,7 @@ Public Class Channels
         Next I
 
         ColorDialog1.CustomColors = intColorList
-        ColorDialog1.Color = Port2ColorB.BackColor
+        ColorDialog1.Color = Port2ColorB.ForeColor
         If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             Port2ColorB.ForeColor = ColorDialog1.Color
         End If

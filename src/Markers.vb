@@ -109,7 +109,9 @@ Public Class Markers
             bsolidbrush = New SolidBrush(dint)
 
             e.Graphics.DrawString(MarkList.Items(e.Index).ToString, e.Font, bsolidbrush, e.Bounds, dMyFormat)
+            bsolidbrush.Dispose()
         End If
+        dMyFormat.Dispose()
 
     End Sub
 

@@ -455,9 +455,10 @@ Module Globals
             Printcr(1, CurrentCurve(0).MeColor.ToArgb.ToString())
             Printcr(1, CurrentCurve(1).MeColor.ToArgb.ToString())
             Printcr(1, CurrentCurve(2).MeColor.ToArgb.ToString())
-            Printcr(1, CurrentCurve(0).MeName)
-            Printcr(1, CurrentCurve(1).MeName)
-            Printcr(1, CurrentCurve(2).MeName)
+            ' Names are written in quotes, so that a comma in one stays part of it.
+            WriteLine(1, CurrentCurve(0).MeName)
+            WriteLine(1, CurrentCurve(1).MeName)
+            WriteLine(1, CurrentCurve(2).MeName)
             Printcr(1, CurrentCurve(0).MeOFF)
             Printcr(1, CurrentCurve(1).MeOFF)
             Printcr(1, CurrentCurve(2).MeOFF)

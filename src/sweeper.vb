@@ -495,6 +495,13 @@ Public Class sweeper
             Dim TC As Integer
             Dim ccc As Integer
 
+            ' With no span the step is zero, and the loop below would never end.
+            If maxf = minf Then
+                MsgBox("The start and stop frequencies must differ")
+                stopsweep()
+                Exit Sub
+            End If
+
             ' This condition must match the one in the loop below and in ReadMultiVatFa. A channel
             ' read there without its Values array sized here would fail on the first store.
             For i = 0 To 2
@@ -519,6 +526,8 @@ Public Class sweeper
             For i = minf To maxf + (stepsize / 2) Step stepsize
 
                 currentlevel = ReadMultiVatFa(i, A2DAvg)
+                ' A reply that timed out closed the port, and no reading from there on is real.
+                If Not CommsUp Then Exit For
 
                 For ch = 0 To 2
                     If (CurrentCurve(ch).MeActive Or LevelRef = ch) Then

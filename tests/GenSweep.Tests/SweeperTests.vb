@@ -104,6 +104,13 @@ Public Class SweeperTests
         Assert.InRange(Trace.Values(0).RL, BandPass(1000000) - 0.06, BandPass(1000000) + 0.06)
         Assert.Equal(10860000, Trace.Values(34).RF)
         Assert.InRange(Trace.Values(34).RL, BandPass(10860000) - 0.06, BandPass(10860000) + 0.06)
+        ' A sweep from a frequency to itself is refused, and the last trace stays.
+        Run(Sub() Forms.sweeper.MinNUD.Value = Forms.sweeper.MaxNUD.Value)
+        Dim Refusal As Form = Nothing
+        Dim Sweeping As IAsyncResult = OpenDialog(Sub() Forms.sweeper.GoBut.PerformClick(), "GenSweep", Refusal)
+        Run(Sub() Refusal.Close())
+        Finish(Sweeping)
+        Assert.Equal(101, Run(Function() CurrentCurve(0).NumPoints))
     End Sub
 
     <Fact>
@@ -327,22 +334,27 @@ Public Class SweeperTests
         Run(Sub()
                 With Forms.Channels
                     .Port1CB.Checked = True
-                    .P1NameTB.Text = "Reference"
+                    .P1NameTB.Text = "Reference, 20 dB"
                     .Port1ColorB.ForeColor = Drawing.Color.Orange
                     .Off1NUD.Value = 3
                     .LevelRef2RB.Checked = True
                     .LScaleNUD.Value = 5
                     .LevOffNUD.Value = -20
-                    .OK_Button.PerformClick()
                 End With
             End Sub)
+        ' Each port's colour picker, taken as it opens, keeps that port's colour.
+        AcceptTheColourShown(Sub() Forms.Channels.Port0ColorB.PerformClick())
+        AcceptTheColourShown(Sub() Forms.Channels.Port1ColorB.PerformClick())
+        AcceptTheColourShown(Sub() Forms.Channels.Port2ColorB.PerformClick())
+        Run(Sub() Forms.Channels.OK_Button.PerformClick())
         Finish(Showing)
         Dim Kept As Action = Sub()
                                  Dim Main As sweeper = Forms.sweeper
-                                 Assert.Equal("Reference", Main.P1NameLab.Text)
+                                 Assert.Equal("Reference, 20 dB", Main.P1NameLab.Text)
                                  Assert.True(Main.P1NameLab.Visible)
                                  Assert.True(Main.C1Group.Enabled)
-                                 Assert.Equal(Drawing.Color.Orange.ToArgb(), Main.P1NameLab.ForeColor.ToArgb())
+                                 Assert.Equal({Drawing.Color.LightGreen.ToArgb(), Drawing.Color.Orange.ToArgb(), Drawing.Color.LightSalmon.ToArgb()},
+                                              {Main.P0NameLab.ForeColor.ToArgb(), Main.P1NameLab.ForeColor.ToArgb(), Main.P2NameLab.ForeColor.ToArgb()})
                                  Assert.Equal(3, CurrentCurve(1).MeOFF)
                                  Assert.Equal(2, LevelRef)
                                  Assert.Equal("0", Main.VLab8.Text)
@@ -351,6 +363,16 @@ Public Class SweeperTests
         Run(Kept)
         Fresh(KeepSettings:=True)
         Run(Kept)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a colour picker of the screen options and takes the colour that it opens with.
+    ''' </summary>
+    Private Shared Sub AcceptTheColourShown(ByVal Click As Action)
+        Dim Picker As Form = Nothing
+        Dim Picking As IAsyncResult = OpenDialog(Click, "Color", Picker)
+        Run(Sub() Picker.Controls.OfType(Of Button)().First(Function(B) B.Text = "OK").PerformClick())
+        Finish(Picking)
     End Sub
 
     <Fact>
@@ -381,8 +403,16 @@ Public Class SweeperTests
         Run(Sub() Forms.sweeper.SendReceive(Phase2String(0)))
         Dim Dialog As Form = Nothing
         Dim Showing As IAsyncResult = OpenDialog(Sub() Forms.sweeper.AD8307ToolStripMenuItem.PerformClick(), "AD8307 Calibration", Dialog)
+        Run(Sub() Forms.AD8307Cal.In1dBNUD.Value = Forms.AD8307Cal.In2dBNUD.Value)
+        ' Calc with two equal levels, before any count is read, is refused and keeps the factors.
+        Dim Refusal As Form = Nothing
+        Dim Calculating As IAsyncResult = OpenDialog(Sub() Forms.AD8307Cal.Button3.PerformClick(), "GenSweep", Refusal)
+        Run(Sub() Refusal.Close())
+        Finish(Calculating)
         Run(Sub()
                 With Forms.AD8307Cal
+                    Assert.Equal(CDec(9.9612), .AD8307ScaleNUD.Value)
+                    Assert.Equal(CDec(-89.8225), .AD8307ConstNUD.Value)
                     .PortNud.Value = 1
                     .In1dBNUD.Value = -10
                     .Button1.PerformClick()
