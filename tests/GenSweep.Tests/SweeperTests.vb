@@ -106,10 +106,7 @@ Public Class SweeperTests
         Assert.InRange(Trace.Values(34).RL, BandPass(10860000) - 0.06, BandPass(10860000) + 0.06)
         ' A sweep from a frequency to itself is refused, and the last trace stays.
         Run(Sub() Forms.sweeper.MinNUD.Value = Forms.sweeper.MaxNUD.Value)
-        Dim Refusal As Form = Nothing
-        Dim Sweeping As IAsyncResult = OpenDialog(Sub() Forms.sweeper.GoBut.PerformClick(), "GenSweep", Refusal)
-        Run(Sub() Refusal.Close())
-        Finish(Sweeping)
+        CloseTheBoxShown(Sub() Forms.sweeper.GoBut.PerformClick(), "GenSweep")
         Assert.Equal(101, Run(Function() CurrentCurve(0).NumPoints))
     End Sub
 
@@ -154,10 +151,7 @@ Public Class SweeperTests
                 AD8307Off(0) = -84
                 Forms.sweeper.A2DAvgNUD.Value = 4
             End Sub)
-        Dim Caution As Form = Nothing
-        Dim Checking As IAsyncResult = OpenDialog(Sub() Forms.sweeper.AD9851CB.Checked = True, "", Caution)
-        Run(Sub() Caution.Close())
-        Finish(Checking)
+        CloseTheBoxShown(Sub() Forms.sweeper.AD9851CB.Checked = True, "")
         Sweep()
         Assert.Equal(4, A2DAvg)
         Assert.Equal(60000000D, Run(Function() Forms.sweeper.MaxNUD.Value))
@@ -405,10 +399,7 @@ Public Class SweeperTests
         Dim Showing As IAsyncResult = OpenDialog(Sub() Forms.sweeper.AD8307ToolStripMenuItem.PerformClick(), "AD8307 Calibration", Dialog)
         Run(Sub() Forms.AD8307Cal.In1dBNUD.Value = Forms.AD8307Cal.In2dBNUD.Value)
         ' Calc with two equal levels, before any count is read, is refused and keeps the factors.
-        Dim Refusal As Form = Nothing
-        Dim Calculating As IAsyncResult = OpenDialog(Sub() Forms.AD8307Cal.Button3.PerformClick(), "GenSweep", Refusal)
-        Run(Sub() Refusal.Close())
-        Finish(Calculating)
+        CloseTheBoxShown(Sub() Forms.AD8307Cal.Button3.PerformClick(), "GenSweep")
         Run(Sub()
                 With Forms.AD8307Cal
                     Assert.Equal(CDec(9.9612), .AD8307ScaleNUD.Value)

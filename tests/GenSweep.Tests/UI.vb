@@ -126,6 +126,16 @@ Module UI
     End Function
 
     ''' <summary>
+    ''' Starts a step that shows a message box titled so, closes the box and waits for the step.
+    ''' </summary>
+    Sub CloseTheBoxShown(ByVal Open As Action, ByVal Title As String)
+        Dim Box As Form = Nothing
+        Dim Started As IAsyncResult = OpenDialog(Open, Title, Box)
+        Run(Sub() Box.Close())
+        Finish(Started)
+    End Sub
+
+    ''' <summary>
     ''' Connects the main window to the board's stand-in, as a user does with Start.
     ''' </summary>
     Sub Connect()
