@@ -191,7 +191,7 @@ Partial Class AD8307Cal
         '
         Me.In1CntNUD.Location = New System.Drawing.Point(122, 40)
         Me.In1CntNUD.Maximum = New Decimal(New Integer() {65472, 0, 0, 0})
-        Me.In1CntNUD.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.In1CntNUD.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.In1CntNUD.Name = "In1CntNUD"
         Me.In1CntNUD.Size = New System.Drawing.Size(65, 20)
         Me.In1CntNUD.TabIndex = 9

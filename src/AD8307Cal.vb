@@ -79,7 +79,7 @@ Public Class AD8307Cal
                 cmd = "A00," & BInt2Hex(AvgNUD.Value)
         End Select
         received = sweeper.SendReceive(cmd)
-        ' The converted reply must fall from 1 to 65472, or assigning it throws.
+        ' The converted reply must fall from 0 to 65472, or assigning it throws.
         In1CntNUD.Value = String2Volt(received)
 
     End Sub

@@ -415,6 +415,10 @@ Public Class SweeperTests
                     .Button3.PerformClick()
                     Assert.Equal(10D, .AD8307ScaleNUD.Value)
                     Assert.Equal(-84D, .AD8307ConstNUD.Value)
+                    ' A read once the interface is gone gives 0 counts.
+                    Forms.sweeper.SerialPort1.Close()
+                    .Button1.PerformClick()
+                    Assert.Equal(0D, .In1CntNUD.Value)
                     .OK_Button.PerformClick()
                 End With
             End Sub)
