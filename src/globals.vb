@@ -239,8 +239,7 @@ Module Globals
         Next i
 
         If Not Mset Then 'no reset do the set maybe
-            ' This literal 8 equals maxmarkers, so both set functions share the same cap.
-            If CurrentCurve(CurveNo).NumMarkers < 8 Then ' set marker
+            If CurrentCurve(CurveNo).NumMarkers < maxmarkers Then ' set marker
                 CurrentCurve(CurveNo).Markers(CurrentCurve(CurveNo).NumMarkers) = index
                 retval = CurrentCurve(CurveNo).NumMarkers
                 CurrentCurve(CurveNo).NumMarkers += 1
@@ -269,7 +268,7 @@ Module Globals
             Next i
 
             If retval = -1 Then '' no marker created yet for this value, so do it
-                If .NumMarkers < MaxMarkers Then
+                If .NumMarkers < maxmarkers Then
                     .Markers(.NumMarkers) = index
                     retval = .NumMarkers
                     .NumMarkers += 1
