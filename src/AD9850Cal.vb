@@ -20,7 +20,7 @@ Public Class AD9850Cal
         Dim rf As Double
         ' The product is formed in Decimal because it can reach about 8.6e17, beyond what a Double
         ' holds exactly. The example gives 10,000,000.009 Hz.
-        rf = (CType(CType(Ratio, Decimal) * FClkNUD.Value, Double)) _
+        rf = CDbl(Ratio * FClkNUD.Value) _
             / (2 ^ 32)
         RealFreqLab.Text = "Exact Freq.=" & rf.ToString("#######0.000Hz")
         ' Set only after the first calculation, because assigning FClkNUD.Value above already
@@ -92,7 +92,7 @@ Public Class AD9850Cal
                                 CDbl(FClkNUD.Value))
             ResultsL.Text = "Command = " & Phase2String(Ratio)
             Dim rf As Double
-            rf = (CType(CType(Ratio, Decimal) * FClkNUD.Value, Double)) _
+            rf = CDbl(Ratio * FClkNUD.Value) _
                 / (2 ^ 32)
             RealFreqLab.Text = "Exact Freq.=" & rf.ToString("#######0.000Hz")
         End If

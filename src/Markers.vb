@@ -134,7 +134,7 @@ Public Class Markers
                         ' Window width for k equal slices of the trace, e.g. 100 points with k = 3
                         ' gives j = 33 and windows starting at 0, 33 and 66. NumPoints > 10 keeps
                         ' j at least 1 for k up to 10, because Step 0 would never end.
-                        j = CInt(Int(CDbl(.NumPoints) / CDbl(k)))
+                        j = CInt(Int(.NumPoints / k))
                         ' Each window covers ifrom to ifrom + j inclusive, so neighbouring windows
                         ' share their end point.
                         For ifrom As Integer = 0 To .NumPoints - j Step j
@@ -239,7 +239,7 @@ Public Class Markers
                     For k = 1 To 10
                         ' Same slicing as MarkTrough: k goes from 1 to 10 windows, and a trace
                         ' needs more than 10 points.
-                        j = CInt(Int(CDbl(.NumPoints) / CDbl(k)))
+                        j = CInt(Int(.NumPoints / k))
                         For ifrom As Integer = 0 To .NumPoints - j Step j
                             'GET MAX VALUE
                             smpeak = mypeak(.Values, ifrom, ifrom + j)

@@ -61,13 +61,13 @@ Module Globals
 
         ' The 32-bit tuning word goes out as four hex bytes, most significant first. For example,
         ' 0x40000000 on the AD9850 gives "D 00,40,00,00,00".
-        Dim i As ULong = d_phase
+        Dim i As ULong
         If AD9851Flg Then
             Mystr = "D 01,"
         Else
             Mystr = "D 00,"
         End If
-        Dim j As ULong = i
+        Dim j As ULong = d_phase
 
         ' The top byte must stay at or below 127. That keeps the tuning word below 2^31, so the
         ' frequency stays below half the reference clock. Otherwise the caller gets this error
@@ -476,9 +476,7 @@ Module Globals
     End Sub
 
     Sub Printcr(ByVal fn As Integer, ByVal strin As String)
-        Dim tmpstring As String
         ' Each value is put on its own line so that Input reads it back as one field.
-        tmpstring = strin + ControlChars.CrLf
-        Print(fn, tmpstring)
+        Print(fn, strin + ControlChars.CrLf)
     End Sub
 End Module

@@ -696,7 +696,7 @@ Public Class sweeper
             ' overpoint returns 0 when nothing is near, so the first point of a trace can never
             ' carry a marker.
             If markno > 0 Then
-                Dim returncode As Integer = SetResetmarker(markno, ns)
+                SetResetmarker(markno, ns)
             End If
         Next
         updatemarkers()
