@@ -197,17 +197,17 @@ Public Class Markers
         'Find maximum value in array between points ifrom and ito
 
         Dim j As Integer
-        Dim minvalue As Double = -1000.0
-        Dim minptr As Integer
+        Dim maxvalue As Double = -1000.0
+        Dim maxptr As Integer
 
         For j = ifrom To ito
-            If myarray(j).DL > minvalue Then
-                minvalue = myarray(j).DL
-                minptr = j
+            If myarray(j).DL > maxvalue Then
+                maxvalue = myarray(j).DL
+                maxptr = j
             End If
         Next j
 
-        mypeak = minptr
+        mypeak = maxptr
 
     End Function
 

@@ -4,7 +4,7 @@ Public Class sweeper
     Public Delegate Sub myDelegate()
     Public minsize As Size
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub sweeper_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Me.Text = "MELRATRA Generic Sweeper V" + MyVersion
         minsize = Me.Size
@@ -82,7 +82,7 @@ Public Class sweeper
         Me.Close()
     End Sub
 
-    Private Sub PictureBox1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles CROScreen.Paint
+    Private Sub CROScreen_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles CROScreen.Paint
         Mydogrid(e)
     End Sub
 
@@ -670,15 +670,15 @@ Public Class sweeper
     ''' </summary>
     Private Function overpoint(ByVal curpoint As Point, ByVal curveno As Integer) As Integer
         Dim closestmarker, tempno As Integer
-        Dim tempmarker As Integer
+        Dim tempdist As Integer
         Dim maxdist As Integer = 100
         Dim curdist As Integer = 110
         closestmarker = 0
         tempno = 0
         For n = 1 To CurrentCurve(curveno).NumPoints - 1
-            tempmarker = (curpoint.X - CurrentCurve(curveno).Ps(n).X) ^ 2 + (curpoint.Y - CurrentCurve(curveno).Ps(n).Y) ^ 2
-            If tempmarker < curdist Then
-                curdist = tempmarker
+            tempdist = (curpoint.X - CurrentCurve(curveno).Ps(n).X) ^ 2 + (curpoint.Y - CurrentCurve(curveno).Ps(n).Y) ^ 2
+            If tempdist < curdist Then
+                curdist = tempdist
                 tempno = n
             End If
         Next
