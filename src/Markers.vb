@@ -78,7 +78,7 @@ Public Class Markers
         'Custom draw each item in the marker list box, draw text in same colour as active trace
         Dim dMyFormat As New StringFormat
         Dim fTabList(1) As Single
-        Dim dint As Color
+        Dim textcolor As Color
         Dim bsolidbrush As SolidBrush
         ' The tab stop is at the frequency header's X position, so each item's columns line up
         ' under the labels.
@@ -98,15 +98,15 @@ Public Class Markers
             ' colour.
             Select Case MarkList.Items(e.Index).substring(0, 1)
                 Case "0"
-                    dint = CurrentCurve(0).MeColor
+                    textcolor = CurrentCurve(0).MeColor
                 Case "1"
-                    dint = CurrentCurve(1).MeColor
+                    textcolor = CurrentCurve(1).MeColor
                 Case "2"
-                    dint = CurrentCurve(2).MeColor
+                    textcolor = CurrentCurve(2).MeColor
                 Case Else
-                    dint = Color.Black
+                    textcolor = Color.Black
             End Select
-            bsolidbrush = New SolidBrush(dint)
+            bsolidbrush = New SolidBrush(textcolor)
 
             e.Graphics.DrawString(MarkList.Items(e.Index).ToString, e.Font, bsolidbrush, e.Bounds, dMyFormat)
             bsolidbrush.Dispose()

@@ -493,7 +493,7 @@ Public Class sweeper
             Dim RFFreq As Double = CDbl(FreqOffNUD.Value)
             Dim StimLevel As Double = CDbl(Channels.LevOffNUD.Value)
             Dim TC As Integer
-            Dim ccc As Integer
+            Dim undrawn As Integer
 
             ' With no span the step is zero, and the loop below would never end.
             If maxf = minf Then
@@ -517,7 +517,7 @@ Public Class sweeper
             SLedLab.BackColor = Color.GreenYellow
             SLedLab.Refresh()
             Application.DoEvents()
-            ccc = 0
+            undrawn = 0
 
 
             ' The loop counter is a Double. Adding half a step to the limit keeps rounding from
@@ -552,9 +552,9 @@ Public Class sweeper
 
                 TC = TC + 1
 
-                ccc = ccc + 1
-                If ccc > NumDisplayPoints Then
-                    ccc = 0
+                undrawn = undrawn + 1
+                If undrawn > NumDisplayPoints Then
+                    undrawn = 0
                     ShowWhatUGotAll(TC)
                 End If
 
@@ -562,8 +562,8 @@ Public Class sweeper
 
             ' A nonzero count means readings arrived after the last redraw, so the final partial
             ' batch is drawn here.
-            If ccc Then
-                ccc = 0
+            If undrawn Then
+                undrawn = 0
                 ShowWhatUGotAll(TC)
 
             End If
@@ -810,7 +810,7 @@ Public Class sweeper
         Dim mymW, myvrms As Double
         Dim tempresult As String
         Dim tempresp As String = ""
-        Dim uSBurst As UInt64
+        Dim Phase As UInt64
 
         ' The timer stays off for the whole tick. DoSweep calls Application.DoEvents, and a tick
         ' arriving during a long sweep would otherwise start a second sweep inside the first.
@@ -840,13 +840,13 @@ Public Class sweeper
                         ' The DDS tuning word is the target frequency times 2^32 divided by the
                         ' clock. For example, 10,000,000 Hz with a clock of 125,000,000 gives
                         ' 343,597,383.68, and CULng rounds that to 343,597,384.
-                        uSBurst = CULng(CDbl(AD9850Cal.FReqNUD.Value) * (2 ^ 32) / CDbl(AD9850Cal.FClkNUD.Value))
-                        tempresp = Phase2String(uSBurst)
+                        Phase = CULng(CDbl(AD9850Cal.FReqNUD.Value) * (2 ^ 32) / CDbl(AD9850Cal.FClkNUD.Value))
+                        tempresp = Phase2String(Phase)
                         AD9850Cal.ResultsL.Text = "Command = " + tempresp
                         ' Converts the rounded word back to hertz to show the frequency actually
                         ' produced. The word above gives about 10,000,000.009 Hz, because one step
                         ' is about 0.029 Hz at that clock.
-                        Dim RealFrq As Double = CDbl(CDec(uSBurst) * AD9850Cal.FClkNUD.Value) / (2 ^ 32)
+                        Dim RealFrq As Double = CDbl(CDec(Phase) * AD9850Cal.FClkNUD.Value) / (2 ^ 32)
                         AD9850Cal.RealFreqLab.Text = "Exact Freq.=" + RealFrq.ToString("#######0.000Hz")
                         tempresp = SendReceive(tempresp)
                         AD9850Cal.Invalidate()
