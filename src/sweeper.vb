@@ -846,7 +846,7 @@ Public Class sweeper
                         ' Converts the rounded word back to hertz to show the frequency actually
                         ' produced. The word above gives about 10,000,000.009 Hz, because one step
                         ' is about 0.029 Hz at that clock.
-                        Dim RealFrq As Double = CDbl(CDec(Phase) * AD9850Cal.FClkNUD.Value) / (2 ^ 32)
+                        Dim RealFrq As Double = CDbl(Phase * AD9850Cal.FClkNUD.Value) / (2 ^ 32)
                         AD9850Cal.RealFreqLab.Text = "Exact Freq.=" + RealFrq.ToString("#######0.000Hz")
                         tempresp = SendReceive(tempresp)
                         AD9850Cal.Invalidate()
